@@ -385,6 +385,7 @@ Public Class ADUserMang
     Private Sub cmdEdt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdt.Click
         If AddMode = VariantType.Empty Then
             AddMode = VariantType.Null
+            oldCode = userid.Text
         End If
         ActiForm()
     End Sub
