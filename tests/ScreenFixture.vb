@@ -1,4 +1,3 @@
-Imports System.Reflection
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 'Opens the User Profile screen as the host does, on the sample data loaded anew, and answers its dialogs.
@@ -37,7 +36,7 @@ Public MustInherit Class ScreenFixture
         Next
     End Sub
 
-    'Records the message box's text and presses its button.
+    'Presses the message box's button of that text; Watch has recorded its message.
     Protected Function Press(ByVal button As String) As Action(Of Form)
         Return Sub(dlg As Form) dlg.Controls.OfType(Of Button).First(Function(b) b.Text = button).PerformClick()
     End Function
