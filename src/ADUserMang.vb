@@ -216,6 +216,8 @@ Public Class ADUserMang
                     updtdttm.Text = IIf(IsDBNull(dtTable2.Rows(0).Item("updtdttm")), "", dtTable2.Rows(0).Item("updtdttm"))
                     cancuser.Text = IIf(IsDBNull(dtTable2.Rows(0).Item("cancuser")), "", dtTable2.Rows(0).Item("cancuser"))
                     cancdttm.Text = IIf(IsDBNull(dtTable2.Rows(0).Item("cancdttm")), "", dtTable2.Rows(0).Item("cancdttm"))
+                    inactuser.Text = IIf(IsDBNull(dtTable2.Rows(0).Item("inactuser")), "", dtTable2.Rows(0).Item("inactuser"))
+                    inactdttm.Text = IIf(IsDBNull(dtTable2.Rows(0).Item("inactdttm")), "", dtTable2.Rows(0).Item("inactdttm"))
                     username.Text = IIf(IsDBNull(dtTable2.Rows(0).Item("username")), "", dtTable2.Rows(0).Item("username"))
                     userpwd.Text = IIf(IsDBNull(dtTable2.Rows(0).Item("userpwd")), "", dtTable2.Rows(0).Item("userpwd"))
                     emailid.Text = IIf(IsDBNull(dtTable2.Rows(0).Item("emailid")), 0, dtTable2.Rows(0).Item("emailid"))
@@ -1109,6 +1111,7 @@ Public Class ADUserMang
                 End If
                 MsgBox("Code deleted Seccessfully!")
                 userid.Text = ""
+                CurRec = VariantType.Empty
                 RefrForm()
                 ActiForm()
             End If

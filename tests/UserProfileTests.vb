@@ -146,6 +146,9 @@ Public Class UserProfileTests
         OnDialogs(Press("Yes"), Press("OK"))
         UserForm.cmdDel.PerformClick()
         Assert.Equal({"Are You Sure, Delete this Record ?", "Are You Sure, Delete this Record ?", "Code deleted Seccessfully!"}, Messages)
+        Assert.Equal("", UserForm.userid.Text & UserForm.username.Text)
+        Assert.False(UserForm.cmdEdt.Enabled)
+        Assert.False(UserForm.cmdDel.Enabled)
         Assert.Equal("1,TESTER,1", Rows("select iscancel,cancuser,length(cancdttm)>0 from adusers where userid='ADMIN'"))
         UserForm.cmdNext.PerformClick()
         Assert.False(UserForm.isCancel.Visible)
@@ -199,6 +202,16 @@ Public Class UserProfileTests
         Assert.Equal("TESTER", UserForm.inactuser.Text)
         UserForm.cmdSav.PerformClick()
         Assert.Equal("1,TESTER," & UserForm.inactdttm.Text & ",0,", Rows("select inactive,inactuser,inactdttm,salespers,spercode from adusers where userid='ACCT01'"))
+        Dim stamp As String = "TESTER," & UserForm.inactdttm.Text
+        UserForm.Close()
+        UserForm = New ADUserMang
+        UserForm.Show()
+        UserForm.cmdPrev.PerformClick()
+        Assert.Equal(stamp, UserForm.inactuser.Text & "," & UserForm.inactdttm.Text)
+        UserForm.cmdEdt.PerformClick()
+        UserForm.username.Text = "Renamed Clerk"
+        UserForm.cmdSav.PerformClick()
+        Assert.Equal("Renamed Clerk," & stamp, Rows("select username,inactuser,inactdttm from adusers where userid='ACCT01'"))
     End Sub
 
     <Fact>
