@@ -520,7 +520,7 @@ Public Class ADUserMang
             sqlstr &= "values('" & SqlText(userid.Text) & "',"
             sqlstr &= "'" & DataGridView1.Rows(i).Cells("menuid").Value & "',"
             sqlstr &= mAlowview & "," & mAlowadd & "," & mAlowedt & "," & mAlowdel & "," & mAlowprnt & "," & mAlowchck & ","
-            sqlstr &= "0,'" & sUserId & "','" & Format(Now, "yyyyMMddhhmmss") & "'"
+            sqlstr &= "0,'" & sUserId & "','" & Format(Now, "yyyyMMddHHmmss") & "'"
             sqlstr &= ");"
         Next i
 
@@ -923,7 +923,7 @@ Public Class ADUserMang
         If AddMode >= 1 Then
             If Inactive.Checked = True Then
                 inactuser.Text = sUserId
-                inactdttm.Text = Format(Now, "yyyyMMdd hh:mm")
+                inactdttm.Text = Format(Now, "yyyyMMdd HH:mm")
             Else
                 inactuser.Text = ""
                 inactdttm.Text = ""
@@ -1101,7 +1101,7 @@ Public Class ADUserMang
             If DummyVar = MsgBoxResult.Yes Then
                 misErrors = VariantType.Empty
                 mErrMessage = ""
-                mQuery = "update adusers set iscancel=1,cancuser='" & sUserId & "',cancdttm='" & Format(Now, "yyyyMMdd hhmm") & "' where "
+                mQuery = "update adusers set iscancel=1,cancuser='" & sUserId & "',cancdttm='" & Format(Now, "yyyyMMdd HHmm") & "' where "
                 mQuery = mQuery & "userid='" & SqlText(Trim(userid.Text)) & "' "
                 mErrMessage = Exec_SQL(dsnCompType, dsnCompStr, mQuery)
                 If Len(Trim(mErrMessage)) > 0 Then
@@ -1119,6 +1119,6 @@ Public Class ADUserMang
     End Sub
 
     Private Function SqlText(ByVal value As String) As String
-        Return Replace(value, "'", "''")
+        Return Replace(Replace(value, "\", "\\"), "'", "''")
     End Function
 End Class

@@ -44,7 +44,7 @@ Public Class UserProfileTests
         UserForm.cmdNew.PerformClick()
         UserForm.userid.Text = id
         UserForm.username.Text = "New User"
-        UserForm.userpwd.Text = "secret"
+        UserForm.userpwd.Text = "se\cret"
         UserForm.emailid.Text = "new@example.com"
         UserForm.brandesc.SelectedValue = 2
         UserForm.defaultmodule.SelectedValue = "SALES"
@@ -62,7 +62,7 @@ Public Class UserProfileTests
         FillNewUser("NEWU")
         UserForm.cmdSav.PerformClick()
         Assert.Empty(Messages)
-        Assert.Equal("New User,secret,new@example.com,O,SALES,2,1,SP002,Carl Dunn,1,0", Rows(
+        Assert.Equal("New User,se\cret,new@example.com,O,SALES,2,1,SP002,Carl Dunn,1,0", Rows(
             "select username,userpwd,emailid,usertype,defaultmodule,brancode,salespers,spercode,sperdesc,dashboardalow,iscancel from adusers where userid='NEWU'"))
         Assert.Equal("01,1,0;0101,1,0;010101,1,1", Rows("select menuid,alowview,alowadd from aduserauth where userid='NEWU' order by menuid"))
         Assert.Equal("2", Rows("select brancode from aduserbrans where userid='NEWU'"))
