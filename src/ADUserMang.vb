@@ -869,31 +869,31 @@ Public Class ADUserMang
         PopulateDataGridView()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BView.Click
+    Private Sub BView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BView.Click
         For i As Integer = 0 To DataGridView1.Rows.Count - 1
             DataGridView1.Rows(i).Cells("alowview").Value = 1
         Next i
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAdd.Click
+    Private Sub BAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAdd.Click
         For i As Integer = 0 To DataGridView1.Rows.Count - 1
             DataGridView1.Rows(i).Cells("alowadd").Value = 1
         Next i
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BEdt.Click
+    Private Sub BEdt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BEdt.Click
         For i As Integer = 0 To DataGridView1.Rows.Count - 1
             DataGridView1.Rows(i).Cells("alowedt").Value = 1
         Next i
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BDel.Click
+    Private Sub BDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BDel.Click
         For i As Integer = 0 To DataGridView1.Rows.Count - 1
             DataGridView1.Rows(i).Cells("alowdel").Value = 1
         Next i
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BPrnt.Click
+    Private Sub BPrnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BPrnt.Click
         For i As Integer = 0 To DataGridView1.Rows.Count - 1
             DataGridView1.Rows(i).Cells("alowprnt").Value = 1
         Next i
