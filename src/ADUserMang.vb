@@ -61,15 +61,15 @@ Public Class ADUserMang
     End Function
 
     Private Sub ADUsers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim dtDabas As DataTable
+        Dim dtDashboards As DataTable
         Dim fname As String
         Dim fileName As String = ""
         fname = Me.GetType.Assembly.GetName.Name
         fname = fname + ".dll"
-        Dim myFIIE As Object 'System.Diagnostics.FileVersionInfo
+        Dim myFileInfo As FileVersionInfo
         If System.IO.File.Exists(sComponentPath & "\" & fname) = True Then
-            myFIIE = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & fname)
-            fileName = myFIIE.FileVersion.ToString
+            myFileInfo = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & fname)
+            fileName = myFileInfo.FileVersion.ToString
         End If
         Me.Text = sMenudesc & " @ " & sCompName & " (" & sUserId & ") " & "Ver. " & fileName
         AlowAdd = Mid(sAccess, 1, 1) = "1"
@@ -79,11 +79,11 @@ Public Class ADUserMang
         ActiInit = VariantType.Empty
         CurRec = VariantType.Empty
         AddMode = VariantType.Empty
-        dtDabas = Get_Dashboards()
+        dtDashboards = Get_Dashboards()
         DBList.Enabled = True
         DBList.Items.Clear()
-        For CrrRw As Integer = 0 To dtDabas.Rows.Count - 1
-            DBList.Items.Add(dtDabas.Rows(CrrRw).Item("dbname"))
+        For CrrRw As Integer = 0 To dtDashboards.Rows.Count - 1
+            DBList.Items.Add(dtDashboards.Rows(CrrRw).Item("dbname"))
         Next CrrRw
         bindBranches()
         bindModules()
