@@ -28,7 +28,7 @@ Public Class ADUserMang
         Dim retval As Boolean
         Select Case intkeydata
             Case Keys.Enter
-                Select Case Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Select Case Me.ActiveControl.GetType.Name.ToUpper
                     Case "NumericUpDown".ToUpper
                         SendKeys.Send("{tab}")
                         retval = True
@@ -394,10 +394,6 @@ Public Class ADUserMang
 
     Private Sub cmdsav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSav.Click
         Dim dtTable, dtTable2 As DataTable
-        Dim DummyMsg As VariantType
-        Dim DummyStr As VariantType
-        Dim DummyEml As VariantType
-        Dim DummySpr As VariantType
         Dim menuid As String
         Dim i As Integer
         Dim CrrRw As Integer
@@ -417,20 +413,20 @@ Public Class ADUserMang
 
         misErrors = VariantType.Empty
         If misErrors <= 0 And Len(Trim(userid.Text)) <= 0 Then
-            DummyMsg = MsgBox("User Id not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("User Id not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Len(Trim(username.Text)) <= 0 Then
-            DummyStr = MsgBox("User Name not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("User Name not properly entered!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Len(Trim(userpwd.Text)) <= 0 Then
-            DummyEml = MsgBox("User Password not written correctly!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("User Password not written correctly!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 Then
             If SalesPers.Checked = True And Len(Trim(spercode.Text)) <= 0 Then
-                DummySpr = MsgBox("Invalid Sales Persons Selected, please select proper one!", MsgBoxStyle.OkOnly, "WARNING")
+                MsgBox("Invalid Sales Persons Selected, please select proper one!", MsgBoxStyle.OkOnly, "WARNING")
                 misErrors = misErrors + 1
             End If
         End If
@@ -945,7 +941,6 @@ Public Class ADUserMang
     End Sub
 
     Private Function ConvertToHtmlFile() As String
-        Dim retval As String = ""
         Dim strHTML As System.Text.StringBuilder = New System.Text.StringBuilder
         Dim i, j As Integer
         Dim strhdr, strcls As String
@@ -1074,8 +1069,7 @@ Public Class ADUserMang
 
         strHTML.Append("</body>")
         strHTML.Append("</html>")
-        retval = strHTML.ToString
-        Return retval
+        Return strHTML.ToString
     End Function
 
     Private Sub sperdesc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sperdesc.SelectedIndexChanged
