@@ -153,8 +153,6 @@ Public Class ADUserMang
         Dim mMenuId As String
         Dim iCrr As Integer
         Dim jCrr As Integer
-        Dim iMax As Integer
-        Dim jMax As Integer
         If AddMode = VariantType.Empty Or (AddMode = VariantType.Null And CurRec = VariantType.Empty) Then
             ''clear
             isCancel.Visible = False
